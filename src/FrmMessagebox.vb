@@ -1,0 +1,2 @@
+Public Class FrmMessagebox
+End Class
