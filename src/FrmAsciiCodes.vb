@@ -193,9 +193,10 @@ Public Class FrmAsciiCodes
             With ListView1
 
                 If .Items.Count > 0 Then
-                    ' The event's item index is taken as the character code, the same rule that
-                    ' InsertSelectedItemText uses.
-                    If e.ItemIndex >= 32 And e.ItemIndex <> 127 Then
+                    ' The first selected row's index is taken as the character code, the same
+                    ' rule that InsertSelectedItemText uses; with no row selected it is -1.
+                    Dim iItemIndex As Integer = If(.SelectedIndices.Count > 0, .SelectedIndices(0), -1)
+                    If iItemIndex >= 32 And iItemIndex <> 127 Then
                         'nicht konvertierungsbedürftig
                         Dim sInsertText As String = String.Empty
                         For i As Integer = 0 To .Items.Count - 1
@@ -227,7 +228,7 @@ Public Class FrmAsciiCodes
 
                         End If
                     Else
-                        SetDefaul(e.ItemIndex)
+                        SetDefaul(iItemIndex)
                     End If
 
                 Else

@@ -67,6 +67,19 @@ Public Class FrmAsciiCodesTests
     End Sub
 
     <Fact>
+    Public Sub SelectingRows_ButtonFollowsTheFirstSelectedRow()
+        Using frm = ShowMainForm()
+            frm.ListView1.Items(65).Selected = True
+            frm.ListView1.Items(65).Selected = False
+            Assert.False(frm.btnInsertASCIICode.Enabled)
+            frm.ListView1.Items(9).Selected = True
+            frm.ListView1.Items(65).Selected = True
+            Assert.Equal("    Zeichen nicht einfügbar", frm.btnInsertASCIICode.Text)
+            Assert.False(frm.btnInsertASCIICode.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Beenden_ClosesTheWindow()
         Dim frm = ShowMainForm()
         frm.btnBeenden.PerformClick()
