@@ -160,7 +160,7 @@ Public Class FrmAsciiCodes
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Fehler in tbbtnInsertASCIICode_Click")
         End Try
     End Sub
-    Private Sub SetDefaul(Optional ByVal iItemIndex As Integer = -1)
+    Private Sub SetDefault(Optional ByVal iItemIndex As Integer = -1)
         With Me.btnInsertASCIICode
             With Me.btnInsertASCIICode
                 If iItemIndex > -1 Then
@@ -174,7 +174,7 @@ Public Class FrmAsciiCodes
                     .Text = Space(4) & "Unicode-Zeichen einfügen"
                 End If
                 .ToolTipText = .Text
-                ' SetDefaul always disables the button, whatever text it sets.
+                ' SetDefault always disables the button, whatever text it sets.
                 .Enabled = False
             End With
         End With
@@ -228,11 +228,11 @@ Public Class FrmAsciiCodes
 
                         End If
                     Else
-                        SetDefaul(iItemIndex)
+                        SetDefault(iItemIndex)
                     End If
 
                 Else
-                    SetDefaul()
+                    SetDefault()
                 End If
             End With
         Catch ex As Exception
