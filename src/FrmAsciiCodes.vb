@@ -7,7 +7,7 @@ Public Class FrmAsciiCodes
         ' disposed here.
         TempImageList.Dispose()
     End Sub
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmAsciiCodes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With Me
             .Text = My.Application.Info.AssemblyName & "-Tabelle"
             ' This is the only image, and every row refers to it as index 0.
