@@ -124,8 +124,8 @@ Public Class FrmAsciiCodes
                                 Dim sTextOutside As String = ary(0).Trim
                                 Dim sTextInside As String = ary(1).Trim
                                 sTextInside = Replace(sTextInside, ")", "")
-                                Dim AsciichBox As New FrmCboInputBox
-                                With AsciichBox
+                                Dim AuswahlDialog As New FrmCboInputBox
+                                With AuswahlDialog
                                     .Text = "Auswahl zweier Einträge!"
                                     .lblHinweistext.Text = "Es stehen 2 Einträge zur Wahl!" & vbNewLine & vbNewLine & "&" & sTextOutside & " oder &" & sTextInside & vbNewLine & vbNewLine & "Wähle deinen Eintrag!"
                                     .cboString.Items.Add(sTextOutside)
