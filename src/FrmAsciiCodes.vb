@@ -82,11 +82,11 @@ Public Class FrmAsciiCodes
 
 
                 If .Items.Count > 0 Then
-                    Dim iItemText_Datensatz As Integer = -1
+                    Dim iItemIndex As Integer = -1
                     Dim sInsertText As String = String.Empty
                     For i As Integer = 0 To .Items.Count - 1
                         If .Items(i).Selected Then
-                            iItemText_Datensatz = i
+                            iItemIndex = i
                             sInsertText = .Items(i).SubItems.Item(2).Text
                             Exit For
                         End If
@@ -95,7 +95,7 @@ Public Class FrmAsciiCodes
                     ' The row index stands for the character code, because exactly one row is
                     ' added per code, in the error case too. With no row selected the index stays
                     ' -1 and the button is disabled.
-                    If iItemText_Datensatz >= 32 And iItemText_Datensatz <> 127 Then
+                    If iItemIndex >= 32 And iItemIndex <> 127 Then
                         'nicht konvertierungsbedürftig
                         btnInsertASCIICode.Enabled = True
                         If sInsertText <> String.Empty Then
