@@ -162,21 +162,19 @@ Public Class FrmAsciiCodes
     End Sub
     Private Sub SetDefault(Optional ByVal iItemIndex As Integer = -1)
         With Me.btnInsertASCIICode
-            With Me.btnInsertASCIICode
-                If iItemIndex > -1 Then
-                    If iItemIndex >= 32 And iItemIndex <> 127 Then
-                        .Text = Space(4) & "Unicode-Zeichen einfügen"
-                    Else
-                        .Text = Space(4) & "Zeichen nicht einfügbar"
-                    End If
-
-                Else
+            If iItemIndex > -1 Then
+                If iItemIndex >= 32 And iItemIndex <> 127 Then
                     .Text = Space(4) & "Unicode-Zeichen einfügen"
+                Else
+                    .Text = Space(4) & "Zeichen nicht einfügbar"
                 End If
-                .ToolTipText = .Text
-                ' SetDefault always disables the button, whatever text it sets.
-                .Enabled = False
-            End With
+
+            Else
+                .Text = Space(4) & "Unicode-Zeichen einfügen"
+            End If
+            .ToolTipText = .Text
+            ' SetDefault always disables the button, whatever text it sets.
+            .Enabled = False
         End With
     End Sub
 
